@@ -1,0 +1,3 @@
+Public Class Hakkinda
+
+End Class
