@@ -160,9 +160,11 @@ Public Class EtiketTool
         BorderStyle = BorderStyle.None
         Location = New Point(10, 10)
 
+        ' Takes the lowest "LabelN" that no control on the page holds, so a removed label's number
+        ' is used again and no two labels share a name.
         Dim Say As Integer = 0
         For I As Integer = 0 To ParentForm.Controls.Count - 1
-            If Me.CompanyName = ParentForm.Controls.Item(I).CompanyName Then
+            If ParentForm.Controls.ContainsKey("Label" + (Say + 1).ToString) Then
                 Say += 1
             End If
         Next
@@ -266,5 +268,6 @@ Public Class EtiketTool
 
         e.Graphics.DrawLine(pen, Size.Width - 1, 0, Size.Width - 1, 5)
         e.Graphics.DrawLine(pen, Size.Width - 5, 0, Size.Width, 0)
+        pen.Dispose()
     End Sub
 End Class

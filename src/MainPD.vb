@@ -80,8 +80,11 @@ Public Class MainPD
                     End Try
 
                 Next
-                ' Drops the trailing "|" from the filter, so "layout" is saved as "layout.xml".
-                Ds.WriteXml(Kaydet.FileName & Kaydet.Filter.Substring(0, Kaydet.Filter.Length - 1))
+                ' Drops the trailing "|" from the filter, so "layout" is saved as "layout.xml". A name
+                ' that already ends in ".xml", such as a file picked to be overwritten, is kept.
+                Dim Uzanti As String = Kaydet.Filter.Substring(0, Kaydet.Filter.Length - 1)
+                If Kaydet.FileName.EndsWith(Uzanti, StringComparison.OrdinalIgnoreCase) Then Uzanti = ""
+                Ds.WriteXml(Kaydet.FileName & Uzanti)
             End If
         Else
             MsgBox("Boş Döküman Kayıt Edilemez", MsgBoxStyle.Critical, "Mobil Print Design")
@@ -113,6 +116,7 @@ Public Class MainPD
     Private Sub AçToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AçToolStripMenuItem.Click
         If Ac.ShowDialog = Windows.Forms.DialogResult.OK Then
             Ds.Tables.Clear()
+            PageView1.Page.Controls.Clear()
             Ds.ReadXml(Ac.FileName)
             PageView1.Genislik = Ds.Tables("Design").Rows(0)("Genislik")
             PageView1.Uzunluk = Ds.Tables("Design").Rows(0)("Uzunluk")
@@ -156,7 +160,7 @@ Public Class MainPD
                 ' If the selected object is not a label, the cast throws and the catch ignores the
                 ' click.
                 Dim etiket As EtiketTool = PropertyGrid1.SelectedObject
-                If etiket.Names = PageView1.Page.Controls(i).Name Then
+                If etiket Is PageView1.Page.Controls(i) Then
                     ' The loop has to stop after removing, because RemoveAt shifts the later
                     ' indices and shortens the count.
                     PageView1.Page.Controls.RemoveAt(i)

@@ -29,6 +29,7 @@ Public Class PageView
             End If
 
         Next
+        Font.Dispose()
     End Sub
 
     Private Sub PageView_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
@@ -104,11 +105,11 @@ Public Class PageView
         Ylocation = MyY - PY
 
         Page.Location = New Point(Xlocation, Ylocation)
-        ' A page larger than the control would get a negative offset, so it is pinned at 30 and 40
-        ' instead. That leaves room for the column numbers drawn 30 px above it and the row
-        ' numbers drawn 35 px to its left.
-        If Page.Location.Y < 0 Then Page.Location = New Point(Page.Location.X, 30)
-        If Page.Location.X < 0 Then Page.Location = New Point(40, Page.Location.Y)
+        ' A page larger than the control, or nearly as large, would get an offset too small for the
+        ' rulers, so it is pinned at 30 and 40 instead. That leaves room for the column numbers
+        ' drawn 30 px above it and the row numbers drawn 35 px to its left.
+        If Page.Location.Y < 30 Then Page.Location = New Point(Page.Location.X, 30)
+        If Page.Location.X < 40 Then Page.Location = New Point(40, Page.Location.Y)
 
         ' The rulers are painted on this control, not on the page, so they must be redrawn after
         ' the page moves.

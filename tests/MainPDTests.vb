@@ -101,7 +101,8 @@ Public Class MainPDTests
         Main.PageView1.Genislik = 80
         Main.PageView1.Uzunluk = 10
         Assert.Equal(New Size(744, 200), Main.PageView1.Page.Size)
-        Assert.Equal(New Point(Main.PageView1.Width \ 2 - 372, Main.PageView1.Height \ 2 - 100), Main.PageView1.Page.Location)
+        ' The control is under 824 px wide, so the page's centred offset would leave no room for the row numbers.
+        Assert.Equal(New Point(40, Main.PageView1.Height \ 2 - 100), Main.PageView1.Page.Location)
     End Sub
 
     <Fact>
@@ -123,6 +124,10 @@ Public Class MainPDTests
         Raise(Label("Label1"), "OnClick", EventArgs.Empty)
         Main.KaldırToolStripMenuItem.PerformClick()
         Assert.Equal({"Label2"}, Main.PageView1.Page.Controls.Cast(Of Control).Select(Function(c) c.Name))
+        Label("Label2").Names = "Musteri"
+        Raise(Label("Label2"), "OnClick", EventArgs.Empty)
+        Main.KaldırToolStripMenuItem.PerformClick()
+        Assert.Equal(0, Main.PageView1.Page.Controls.Count)
     End Sub
 
     <Fact>
@@ -143,6 +148,9 @@ Public Class MainPDTests
         Dim rows = ds.Tables("Design").Rows
         Assert.Equal(2, rows.Count)
         Assert.Equal({"60", "20", "COM1", "Ad", "", "3", "Label1", "", "False", "K", "0", "0", "Musteri", "False"}, rows(1).ItemArray)
+
+        ClickAndAnswer(Main.KaydetToolStripMenuItem, Path.Combine(Folder, "copy.xml"))
+        Assert.True(File.Exists(Path.Combine(Folder, "copy.xml")))
     End Sub
 
     <Fact>
@@ -163,7 +171,7 @@ Public Class MainPDTests
         ClickAndAnswer(Main.AçToolStripMenuItem, file)
         Assert.Equal("", Main.PageView1.SayfaTablo)
         Assert.False(Label("Label1").SayfaSonu)
-        Assert.Equal(2, Main.PageView1.Page.Controls.Count)
+        Assert.Equal(1, Main.PageView1.Page.Controls.Count)
     End Sub
 
     <Fact>
