@@ -28,8 +28,8 @@ Partial Class MainPD
         Me.AçToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.KaydetToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ÇıkışToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.YardımToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.HakkındaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.HakkındaToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.TsLabel = New System.Windows.Forms.ToolStripLabel
         Me.TsEtiket = New System.Windows.Forms.ToolStripButton
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip
@@ -56,7 +56,7 @@ Partial Class MainPD
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DosyaToolStripMenuItem, Me.HakkındaToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DosyaToolStripMenuItem, Me.YardımToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
@@ -95,18 +95,18 @@ Partial Class MainPD
         Me.ÇıkışToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.ÇıkışToolStripMenuItem.Text = "Çıkış"
         '
+        'YardımToolStripMenuItem
+        '
+        Me.YardımToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HakkındaToolStripMenuItem})
+        Me.YardımToolStripMenuItem.Name = "YardımToolStripMenuItem"
+        Me.YardımToolStripMenuItem.Size = New System.Drawing.Size(51, 20)
+        Me.YardımToolStripMenuItem.Text = "Yardım"
+        '
         'HakkındaToolStripMenuItem
         '
-        Me.HakkındaToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HakkındaToolStripMenuItem1})
         Me.HakkındaToolStripMenuItem.Name = "HakkındaToolStripMenuItem"
-        Me.HakkındaToolStripMenuItem.Size = New System.Drawing.Size(51, 20)
-        Me.HakkındaToolStripMenuItem.Text = "Yardım"
-        '
-        'HakkındaToolStripMenuItem1
-        '
-        Me.HakkındaToolStripMenuItem1.Name = "HakkındaToolStripMenuItem1"
-        Me.HakkındaToolStripMenuItem1.Size = New System.Drawing.Size(117, 22)
-        Me.HakkındaToolStripMenuItem1.Text = "Hakkında"
+        Me.HakkındaToolStripMenuItem.Size = New System.Drawing.Size(117, 22)
+        Me.HakkındaToolStripMenuItem.Text = "Hakkında"
         '
         'TsLabel
         '
@@ -222,8 +222,8 @@ Partial Class MainPD
     Friend WithEvents TsEtiket As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
     Friend WithEvents YeniDizaynToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents YardımToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HakkındaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents HakkındaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Kaydet As System.Windows.Forms.SaveFileDialog
     Friend WithEvents Ac As System.Windows.Forms.OpenFileDialog
     Friend WithEvents EtiketMenu As System.Windows.Forms.ContextMenuStrip

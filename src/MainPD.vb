@@ -24,7 +24,7 @@ Public Class MainPD
         EtiketTools.CreateObj()
     End Sub
 
-    Private Sub HakkındaToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HakkındaToolStripMenuItem1.Click
+    Private Sub HakkındaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HakkındaToolStripMenuItem.Click
         Dim hk As New Hakkinda
         hk.Show()
     End Sub
@@ -46,33 +46,33 @@ Public Class MainPD
             ' it changes the saved file name.
             Kaydet.Filter = ".xml|"
             If Kaydet.ShowDialog = Windows.Forms.DialogResult.OK Then
-                Dim a As EtiketTool
+                Dim etiket As EtiketTool
                 ' Rebuilds the empty "Design" table so rows from an earlier save are not written
                 ' again.
                 Tablo()
                 For i As Integer = 0 To PageView1.Page.Controls.Count - 1
                     ' Every control on the page is cast to EtiketTool, so any other control type
                     ' here would throw.
-                    a = PageView1.Page.Controls(i)
+                    etiket = PageView1.Page.Controls(i)
                     Ds.Tables("Design").Rows.Add()
                     ' Page width, length and port are repeated on every row; opening reads them
                     ' from the first row only.
                     Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Genislik") = PageView1.Genislik
                     Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Uzunluk") = PageView1.Uzunluk
                     Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Port") = PageView1.Port
-                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Deger") = a.Deger
-                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Format") = a.Format
-                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Karakter") = a.Karakter
-                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Names") = a.Names
-                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Tablo") = a.Tablo
-                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Dongu") = a.Dongu
-                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Tip") = a.Tip
-                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Satir") = a.Satir
-                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Sutun") = a.Sutun
+                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Deger") = etiket.Deger
+                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Format") = etiket.Format
+                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Karakter") = etiket.Karakter
+                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Names") = etiket.Names
+                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Tablo") = etiket.Tablo
+                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Dongu") = etiket.Dongu
+                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Tip") = etiket.Tip
+                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Satir") = etiket.Satir
+                    Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("Sutun") = etiket.Sutun
                     ' If either value can't be read, the row gets "" and False instead.
                     Try
                         Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("SayfaTablo") = PageView1.SayfaTablo
-                        Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("SayfaSonu") = a.SayfaSonu
+                        Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("SayfaSonu") = etiket.SayfaSonu
 
                     Catch ex As Exception
                         Ds.Tables("Design").Rows(Ds.Tables("Design").Rows.Count - 1)("SayfaTablo") = ""

@@ -1,5 +1,5 @@
 Public Class PageView
-    Dim DPageWitdh As Integer = 0
+    Dim DPageWidth As Integer = 0
     Dim DPageHeight As Integer = 0
     Dim DPort As String = "COM1"
     Dim DSayfaTablo As String = ""
@@ -47,7 +47,7 @@ Public Class PageView
     <System.ComponentModel.Category("Mobile PD")> _
     Public Overridable Property Genislik() As Integer
         Get
-            Return DPageWitdh
+            Return DPageWidth
         End Get
         Set(ByVal Value As Integer)
             ' One column is 9.3 px wide, so 80 columns give CInt(744.0) = 744 px. Resizing the
@@ -56,7 +56,7 @@ Public Class PageView
             Dim YeniGenislik As Integer
             YeniGenislik = CInt(Value * Xoran)
             Page.Size = New Size(YeniGenislik, Page.Size.Height)
-            DPageWitdh = Value
+            DPageWidth = Value
         End Set
     End Property
     <System.ComponentModel.Category("Mobile PD")> _

@@ -62,7 +62,7 @@ Public Class MainPDTests
             AddHandler t.Tick, Sub()
                                    t.Stop()
                                    Dim f As MainPD = Application.OpenForms.Cast(Of Form).Last()
-                                   seen = {f.Text, f.DosyaToolStripMenuItem.Text, f.HakkındaToolStripMenuItem.Text, f.TsEtiket.Text,
+                                   seen = {f.Text, f.DosyaToolStripMenuItem.Text, f.YardımToolStripMenuItem.Text, f.TsEtiket.Text,
                                            f.PageView1.Genislik, f.PageView1.Uzunluk, f.PageView1.Page.Size, f.PropertyGrid1.Visible}
                                    f.Close()
                                End Sub
@@ -187,7 +187,7 @@ Public Class MainPDTests
 
     <Fact>
     Public Sub About_OpensHakkinda()
-        Main.HakkındaToolStripMenuItem1.PerformClick()
+        Main.HakkındaToolStripMenuItem.PerformClick()
         Dim about As Form = Application.OpenForms.OfType(Of Hakkinda).Single()
         about.Close()
     End Sub
