@@ -114,13 +114,9 @@ Public Class EtiketTool
             Return DBoy
         End Get
         Set(ByVal Value As Integer)
-            Dim i As Integer
-            Dim j As Double
-            j = 9.3
-            ' The width is 9.3 pixels per character, and the Double is rounded when it is stored
-            ' in the Integer: 10 gives 93, 3 gives 27.9, which becomes 28.
-            i = Value * j
-            Size = New Size(i, Size.Height)
+            ' The width is 9.3 pixels per character, rounded to whole pixels: 10 gives 93, 3 gives
+            ' 27.9, which becomes 28.
+            Size = New Size(CInt(Value * 9.3), Size.Height)
             DBoy = Value
         End Set
     End Property
@@ -229,11 +225,9 @@ Public Class EtiketTool
     End Sub
     Private Sub EtiketTool_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         If mdb Then
-            Dim xPoint As Integer = e.X
-            Dim yPoint As Integer = e.Y
             ' e.X and e.Y are relative to the label, so subtracting the grab offset keeps the
             ' grabbed point under the cursor.
-            Location = New Point(Me.Location.X + xPoint - mdx, Me.Location.Y + yPoint - mdy)
+            Location = New Point(Me.Location.X + e.X - mdx, Me.Location.Y + e.Y - mdy)
         End If
     End Sub
     Private Sub EtiketTool_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp

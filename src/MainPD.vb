@@ -32,10 +32,7 @@ Public Class MainPD
     Private Sub MainPD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The property grid lists only properties marked with the "Mobile PD" category, so a new
         ' property needs that category to show up.
-        Dim att As Attribute = New CategoryAttribute("Mobile PD")
-        Dim atts(0) As Attribute
-        atts(0) = att
-        PropertyGrid1.BrowsableAttributes = New AttributeCollection(atts)
+        PropertyGrid1.BrowsableAttributes = New AttributeCollection(New CategoryAttribute("Mobile PD"))
     End Sub
 
     Private Sub KaydetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KaydetToolStripMenuItem.Click

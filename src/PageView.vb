@@ -52,10 +52,7 @@ Public Class PageView
         Set(ByVal Value As Integer)
             ' One column is 9.3 px wide, so 80 columns give CInt(744.0) = 744 px. Resizing the
             ' page re-centres it through Page_Resize.
-            Dim Xoran As Double = 9.3
-            Dim YeniGenislik As Integer
-            YeniGenislik = CInt(Value * Xoran)
-            Page.Size = New Size(YeniGenislik, Page.Size.Height)
+            Page.Size = New Size(CInt(Value * 9.3), Page.Size.Height)
             DPageWidth = Value
         End Set
     End Property
@@ -66,11 +63,7 @@ Public Class PageView
         End Get
         Set(ByVal Value As Integer)
             ' One row is 20 px high, so 10 rows give 200 px.
-            Dim Xoran As Double = 20
-            Dim YeniUzunluk As Integer
-
-            YeniUzunluk = CInt(Value * Xoran)
-            Page.Size = New Size(Page.Size.Width, YeniUzunluk)
+            Page.Size = New Size(Page.Size.Width, Value * 20)
             DPageHeight = Value
         End Set
     End Property
@@ -100,11 +93,7 @@ Public Class PageView
         MyY = CInt(Me.Size.Height / 2)
         PY = CInt(Page.Size.Height / 2)
 
-        Dim Xlocation, Ylocation As Integer
-        Xlocation = MyX - PX
-        Ylocation = MyY - PY
-
-        Page.Location = New Point(Xlocation, Ylocation)
+        Page.Location = New Point(MyX - PX, MyY - PY)
         ' A page larger than the control, or nearly as large, would get an offset too small for the
         ' rulers, so it is pinned at 30 and 40 instead. That leaves room for the column numbers
         ' drawn 30 px above it and the row numbers drawn 35 px to its left.
